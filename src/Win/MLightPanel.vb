@@ -4,7 +4,7 @@ Imports System.Windows.Forms.Design
 
 Namespace Win
 
-    <DefaultEvent("BackColorInfoChanged"), AttributeUsage(AttributeTargets.All), DefaultProperty("BackColorInfo"), ToolboxBitmap(GetType(Sellemex.MLightPanel), "MLightPanel")> _
+    <DefaultEvent("BackColorInfoChanged"), AttributeUsage(AttributeTargets.All), DefaultProperty("BackColorInfo"), ToolboxBitmap(GetType(Sellemex.Win.MLightPanel), "MLightPanel")> _
     Public Class MLightPanel
         Inherits Panel
 
