@@ -1,5 +1,3 @@
-Imports Sellemex.Win.clsBackColorInfo
-
 Public Class BackColorInfoTests
 
     <Fact>

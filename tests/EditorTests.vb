@@ -1,7 +1,3 @@
-Imports System.ComponentModel
-Imports System.Drawing.Drawing2D
-Imports Sellemex.Win.clsBackColorInfo
-
 Public Class EditorTests
 
     <Fact>
@@ -28,8 +24,7 @@ Public Class EditorTests
             Assert.Same(given, editor.EditValue(Nothing, New DialogService(chooseHatch, DialogResult.Cancel), given))
 
             Assert.Equal(HatchStyle.Vertical, lightPanel.BackColorInfo.HatchHatchStyle)
-            Dim bmp As New Bitmap(40, 40)
-            lightPanel.DrawToBitmap(bmp, New Rectangle(0, 0, 40, 40))
+            Dim bmp As Bitmap = Snapshot(lightPanel)
             Dim seen As New HashSet(Of Integer)
             For x As Integer = 0 To 39
                 seen.Add(bmp.GetPixel(x, 20).ToArgb())

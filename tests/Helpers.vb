@@ -7,10 +7,15 @@ Friend Module Helpers
     Function Render(ByVal info As Win.clsBackColorInfo) As Bitmap
         Using lightPanel As New Win.MLightPanel With {.Size = New Size(100, 60), .BackColor = Color.Blue}
             lightPanel.BackColorInfo = info
-            Dim bmp As New Bitmap(100, 60)
-            lightPanel.DrawToBitmap(bmp, New Rectangle(0, 0, 100, 60))
-            Return bmp
+            Return Snapshot(lightPanel)
         End Using
+    End Function
+
+    ''' <summary>Paints the panel into a bitmap of its size.</summary>
+    Function Snapshot(ByVal lightPanel As Win.MLightPanel) As Bitmap
+        Dim bmp As New Bitmap(lightPanel.Width, lightPanel.Height)
+        lightPanel.DrawToBitmap(bmp, New Rectangle(Point.Empty, lightPanel.Size))
+        Return bmp
     End Function
 
     ''' <summary>A 20x20 image, red on its left half and yellow on its right.</summary>

@@ -1,5 +1,3 @@
-Imports Sellemex.Win.clsBackColorInfo
-
 Public Class PanelTests
 
     <Fact>
@@ -52,9 +50,7 @@ Public Class PanelTests
             lightPanel.BackColorInfo = Nothing
 
             Assert.Equal(1, raised)
-            Dim bmp As New Bitmap(20, 20)
-            lightPanel.DrawToBitmap(bmp, New Rectangle(0, 0, 20, 20))
-            Assert.Equal(Color.Red.ToArgb(), bmp.GetPixel(10, 10).ToArgb())
+            Assert.Equal(Color.Red.ToArgb(), Snapshot(lightPanel).GetPixel(10, 10).ToArgb())
         End Using
     End Sub
 
@@ -95,9 +91,7 @@ Public Class PanelTests
         ' SuspendDrawing is a state of the panel's own instance, which CopyFrom leaves alone.
         Using lightPanel As New Win.MLightPanel With {.Size = New Size(20, 20), .BackColor = Color.Blue}
             lightPanel.BackColorInfo.SuspendDrawing = True
-            Dim bmp As New Bitmap(20, 20)
-            lightPanel.DrawToBitmap(bmp, New Rectangle(0, 0, 20, 20))
-            Assert.Equal(Color.Blue.ToArgb(), bmp.GetPixel(10, 10).ToArgb())
+            Assert.Equal(Color.Blue.ToArgb(), Snapshot(lightPanel).GetPixel(10, 10).ToArgb())
         End Using
     End Sub
 
