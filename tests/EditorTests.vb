@@ -36,15 +36,20 @@ Public Class EditorTests
     <Fact>
     Public Sub PaintValuePaintsTheSwatchIntoTheBounds()
         Dim solid As New Win.clsBackColorInfo With {.BackColorType = BackColorTypeEnum.Solid, .ColorSolid = Color.Red}
-        Dim bmp As New Bitmap(20, 12)
-        Using g As Graphics = Graphics.FromImage(bmp)
-            Dim editor As New Win.BackColorSelectEditor
-            Assert.True(editor.GetPaintValueSupported())
-            editor.PaintValue(New Drawing.Design.PaintValueEventArgs(Nothing, solid, g, New Rectangle(2, 2, 10, 6)))
-        End Using
+        Dim texture As New Win.clsBackColorInfo With {.BackColorType = BackColorTypeEnum.Texture, .TextureImage = RedYellowImage()}
+        Dim editor As New Win.BackColorSelectEditor
+        Assert.True(editor.GetPaintValueSupported())
 
-        Assert.Equal(Color.Red.ToArgb(), bmp.GetPixel(5, 5).ToArgb())
-        Assert.Equal(0, bmp.GetPixel(15, 10).ToArgb())
+        For Each value As Win.clsBackColorInfo In {solid, texture}
+            Dim bmp As New Bitmap(20, 12)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                editor.PaintValue(New Drawing.Design.PaintValueEventArgs(Nothing, value, g, New Rectangle(4, 4, 10, 6)))
+            End Using
+
+            Assert.Equal(Color.Red.ToArgb(), bmp.GetPixel(6, 6).ToArgb())
+            Assert.Equal(0, bmp.GetPixel(0, 0).ToArgb())
+            Assert.Equal(0, bmp.GetPixel(16, 11).ToArgb())
+        Next
     End Sub
 
     <Theory>

@@ -792,10 +792,8 @@ Namespace Win
                             If .TextureImage Is Nothing Then
                                 Exit Sub
                             Else
-                                ' The preview always stretches the whole image over a rectangle of
-                                ' the bounds' size at 0,0. Wrap style, scale and alpha are not
-                                ' applied.
-                                _rect = New System.Drawing.Rectangle(0, 0, _rect.Width, _rect.Height)
+                                ' The preview always stretches the whole image over the bounds.
+                                ' Wrap style, scale and alpha are not applied.
                                 e.Graphics.DrawImage(.TextureImage, _rect, 0, 0, .TextureImage.Width, .TextureImage.Height, GraphicsUnit.Pixel)
 
                                 _rect = Nothing
