@@ -57,9 +57,9 @@ Friend Class frmBackColor
 
 #Region "Alpha / Solid Color Events"
     ''' <summary>
-    ''' The preview repaints only when the mouse is released, not on each Scroll step.
+    ''' The preview repaints only when the mouse or key is released, not on each Scroll step.
     ''' </summary>
-    Private Sub TrackAlpha_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrackAlpha.MouseUp
+    Private Sub TrackAlpha_MouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackAlpha.MouseUp, TrackAlpha.KeyUp
         PnlPreview.Invalidate()
     End Sub
     Private Sub TrackAlpha_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackAlpha.Scroll
@@ -175,9 +175,13 @@ Friend Class frmBackColor
                 .FilterIndex = 2
 
                 If (.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-                    ' Image.FromFile keeps the file locked while the image is alive, and it throws
-                    ' if the file is not a readable image.
-                    ColorBackInfo.TextureImage = Image.FromFile(OpenDlg.FileName)
+                    ' Image.FromFile keeps the file locked while the image is alive. A file that
+                    ' is not a readable image is reported, and the current image stays.
+                    Try
+                        ColorBackInfo.TextureImage = Image.FromFile(OpenDlg.FileName)
+                    Catch ex As Exception
+                        MsgBox(ex.Message, MsgBoxStyle.Critical, "Select a bitmap file")
+                    End Try
                     PnlPreview.Invalidate()
                 End If
             End With

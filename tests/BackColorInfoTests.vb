@@ -1,7 +1,7 @@
 Public Class BackColorInfoTests
 
     <Fact>
-    Public Sub CopyFromTakesTheStopsIntoItsOwnListAndIgnoresNothing()
+    Public Sub CopyFromTakesTheStopsIntoItsOwnListAndIgnoresNothingOrItself()
         Dim source As New Win.clsBackColorInfo With {.BackColorType = BackColorTypeEnum.GradientMulti, .AlphaValue = 100}
         source.ColorGradientMulti = New List(Of GradientMultiInfoStruct) From {
             New GradientMultiInfoStruct With {.Color = Color.Red, .Position = 0},
@@ -15,6 +15,11 @@ Public Class BackColorInfoTests
         Assert.True(copy.CopyFrom(Nothing))
         Assert.Equal(BackColorTypeEnum.GradientMulti, copy.BackColorType)
         Assert.Equal(100, copy.AlphaValue)
+        Assert.Equal(2, copy.GradientMultiNbrOfColors())
+
+        ' Handing an instance its own list, or itself, keeps the stops.
+        copy.ColorGradientMulti = copy.ColorGradientMulti
+        Assert.True(copy.CopyFrom(copy))
         Assert.Equal(2, copy.GradientMultiNbrOfColors())
     End Sub
 

@@ -39,6 +39,27 @@ Public Class PanelTests
     End Sub
 
     <Fact>
+    Public Sub ZoomFitsTheWholeImageInsideTheSurfaceWithItsAlpha()
+        Dim wide As New Bitmap(40, 10)
+        Using g As Graphics = Graphics.FromImage(wide)
+            g.Clear(Color.Red)
+        End Using
+        Dim zoomed As New Win.clsBackColorInfo With {.BackColorType = BackColorTypeEnum.Texture, .TextureImage = wide, .TextureWrapStyle = WrapStylesEnum.Zoom, .AlphaValue = 128}
+        Dim bmp As Bitmap = Render(zoomed)
+        AssertNear(Color.FromArgb(128, 0, 127), bmp.GetPixel(50, 30), 8)
+        Assert.Equal(Color.Blue.ToArgb(), bmp.GetPixel(50, 5).ToArgb())
+
+        ' Turned upright, the image fits the height of a tall surface.
+        wide.RotateFlip(RotateFlipType.Rotate90FlipNone)
+        Using lightPanel As New Win.MLightPanel With {.Size = New Size(60, 100), .BackColor = Color.Blue}
+            lightPanel.BackColorInfo = zoomed
+            bmp = Snapshot(lightPanel)
+        End Using
+        AssertNear(Color.FromArgb(128, 0, 127), bmp.GetPixel(30, 50), 8)
+        Assert.Equal(Color.Blue.ToArgb(), bmp.GetPixel(5, 50).ToArgb())
+    End Sub
+
+    <Fact>
     Public Sub SettingBackColorInfoCopiesRepaintsAndRaisesOnce()
         Using lightPanel As New Win.MLightPanel With {.Size = New Size(20, 20)}
             Dim raised As Integer = 0

@@ -231,11 +231,11 @@ Namespace Win
                 End If
             End Get
             Set(whatValue As List(Of GradientMultiInfoStruct))
-                ' A Nothing value is ignored and the current stops stay. Otherwise the given list
-                ' replaces the stored one by reference, so later changes the caller makes to it
-                ' are seen here.
+                ' A Nothing value, or the list already stored, is ignored and the current stops
+                ' stay. Otherwise the given list replaces the stored one by reference, so later
+                ' changes the caller makes to it are seen here.
                 Try
-                    If whatValue IsNot Nothing Then
+                    If whatValue IsNot Nothing AndAlso whatValue IsNot _ColorGradientMulti Then
                         _ColorGradientMulti.Clear()
                         _ColorGradientMulti = whatValue
                     End If
@@ -309,9 +309,9 @@ Namespace Win
             End Get
             Set(whatValue As Single)
                 Try
-                    ' Scale factors are limited to 0 to 1, so a tile can be shrunk but not
+                    ' Scale factors are above 0 and at most 1, so a tile can be shrunk but not
                     ' enlarged. For example, 0.2 draws each tile at one fifth of the image size.
-                    If whatValue >= 0.0F And whatValue <= 1.0F Then _TextureScaleX = whatValue
+                    If whatValue > 0.0F And whatValue <= 1.0F Then _TextureScaleX = whatValue
                 Catch
                 End Try
             End Set
@@ -323,7 +323,7 @@ Namespace Win
             End Get
             Set(whatValue As Single)
                 Try
-                    If whatValue >= 0.0F And whatValue <= 1.0F Then _TextureScaleY = whatValue
+                    If whatValue > 0.0F And whatValue <= 1.0F Then _TextureScaleY = whatValue
                 Catch
                 End Try
             End Set
@@ -546,7 +546,9 @@ Namespace Win
                     Select Case .BackColorType
                         Case BackColorTypeEnum.Solid
                             Dim solidColor As Color = Color.FromArgb(.AlphaValue, .ColorSolid)
-                            e.Graphics.FillRectangle(New SolidBrush(solidColor), rect)
+                            Using _sb As New SolidBrush(solidColor)
+                                e.Graphics.FillRectangle(_sb, rect)
+                            End Using
 
                         Case BackColorTypeEnum.GradientTwo
                             Dim gradientColor1 As Color = Color.FromArgb(.AlphaValue, .ColorGradient1)
@@ -650,7 +652,7 @@ Namespace Win
                                     Case WrapStylesEnum.Normal, WrapStylesEnum.Stretch, WrapStylesEnum.Center, WrapStylesEnum.Zoom
                                         Dim _imageAttr As New System.Drawing.Imaging.ImageAttributes
                                         Dim colorMatrix As New System.Drawing.Imaging.ColorMatrix()
-                                        colorMatrix.Matrix33 = CSng(256 - .AlphaValue)
+                                        colorMatrix.Matrix33 = CSng(.AlphaValue / 255)
                                         _imageAttr.SetColorMatrix(colorMatrix)
                                         Dim _rect As System.Drawing.Rectangle = GetImageRect(rect, .TextureImage, .TextureWrapStyle)
                                         ' The image is drawn into a rectangle measured from 0,0;
@@ -707,7 +709,9 @@ Namespace Win
                     Select Case .BackColorType
                         Case BackColorTypeEnum.Solid
                             Dim solidColor As Color = Color.FromArgb(.AlphaValue, .ColorSolid)
-                            e.Graphics.FillRectangle(New SolidBrush(solidColor), _rect)
+                            Using _sb As New SolidBrush(solidColor)
+                                e.Graphics.FillRectangle(_sb, _rect)
+                            End Using
 
                         Case BackColorTypeEnum.GradientTwo
                             Dim gradientColor1 As Color = Color.FromArgb(.AlphaValue, .ColorGradient1)
@@ -807,15 +811,15 @@ Namespace Win
         End Sub
 
         ''' <summary>
-        ''' Copies every setting from whatBackColorInfo. Nothing returns True and leaves this
-        ''' instance unchanged. A failure returns False, and some settings may already have been
-        ''' copied.
+        ''' Copies every setting from whatBackColorInfo. Nothing, or this instance itself, returns
+        ''' True and leaves this instance unchanged. A failure returns False, and some settings may
+        ''' already have been copied.
         ''' </summary>
         Public Function CopyFrom(ByVal whatBackColorInfo As clsBackColorInfo) As Boolean
             Dim tempStructure, originalStructure As GradientMultiInfoStruct
             Try
 
-                If whatBackColorInfo Is Nothing Then Return True
+                If whatBackColorInfo Is Nothing OrElse whatBackColorInfo Is Me Then Return True
 
                 With whatBackColorInfo
                     ' Values go through the property setters, so their range checks apply again.
@@ -845,7 +849,6 @@ Namespace Win
                         Me.TextureImage = Nothing
                     End If
 
-                    Me.TextureImage = .TextureImage
                     Me.TextureWrapStyle = .TextureWrapStyle
                     Me.TextureScaleX = .TextureScaleX
                     Me.TextureScaleY = .TextureScaleY
@@ -1057,22 +1060,22 @@ Namespace Win
                     Dim _ratio As Single
 
                     ' The image's aspect ratio decides which side of the surface is matched. For a
-                    ' 200x100 image (ratio 2) on a 400x150 surface, w/h is above 1, so the height
-                    ' stays 150, the width becomes 300 and X is 50.
+                    ' 200x100 image (ratio 2) on a 400x150 surface, w/h is above the ratio, so the
+                    ' height stays 150, the width becomes 300 and X is 50.
                     _ratio = CSng(img.Width / img.Height)
 
                     If _ratio > 1.0F Then
                         _proportionY = CSng(w / h)
 
-                        If _proportionY > 1.0F Then
+                        If _proportionY > _ratio Then
                             _delta = (h * _ratio)
                             rect.Height = h
                             rect.Width = CInt(_delta)
                             rect.X = CInt(((w) - (rect.Width)) / 2)
                             rect.Y = 0
                         Else
-                            ' For a 200x100 image on a 100x150 surface, w/h is below 1, so the
-                            ' width stays 100, the height becomes 50 and Y is 50.
+                            ' For a 200x100 image on a 100x150 surface, w/h is below the ratio, so
+                            ' the width stays 100, the height becomes 50 and Y is 50.
                             _delta = (w * (1 / _ratio))
                             rect.Width = (w)
                             rect.Height = CInt(_delta)
@@ -1081,12 +1084,12 @@ Namespace Win
                         End If
 
                     ElseIf _ratio < 1.0F Then
-                        ' A tall image compares h/w instead. For a 100x200 image (ratio 0.5) on a
-                        ' 300x200 surface, h/w is below 1, so the height stays 200, the width
-                        ' becomes 100 and X is 100.
+                        ' A tall image compares h/w with its own h/w instead. For a 100x200 image
+                        ' (ratio 0.5) on a 300x200 surface, h/w is below 2, so the height stays
+                        ' 200, the width becomes 100 and X is 100.
                         _proportionY = CSng((h) / (w))
 
-                        If _proportionY > 1.0F Then
+                        If _proportionY > 1 / _ratio Then
                             _delta = (w * (1 / _ratio))
                             rect.Width = (w)
                             rect.Height = CInt(_delta)
