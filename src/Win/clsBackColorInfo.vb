@@ -18,7 +18,7 @@ Namespace Win
         ''' <summary>
         ''' Upper limit on the number of multi-color stops, exposed through GradientMultiMaxColors.
         ''' </summary>
-        Private Const _MaximimGradientColors As Integer = 50
+        Private Const _MaximumGradientColors As Integer = 50
 
 #End Region
 
@@ -213,7 +213,7 @@ Namespace Win
 
         Friend ReadOnly Property GradientMultiMaxColors As Integer
             Get
-                Return _MaximimGradientColors
+                Return _MaximumGradientColors
             End Get
         End Property
 
@@ -224,11 +224,7 @@ Namespace Win
         <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Content)>
         Public Property ColorGradientMulti As List(Of GradientMultiInfoStruct)
             Get
-                If Not _ColorGradientMulti Is Nothing Then
-                    Return _ColorGradientMulti
-                Else
-                    Return Nothing
-                End If
+                Return _ColorGradientMulti
             End Get
             Set(whatValue As List(Of GradientMultiInfoStruct))
                 ' A Nothing value, or the list already stored, is ignored and the current stops
@@ -279,11 +275,7 @@ Namespace Win
 
         Public Property TextureImage As Image
             Get
-                If Not _TextureImage Is Nothing Then
-                    Return _TextureImage
-                Else
-                    Return Nothing
-                End If
+                Return _TextureImage
             End Get
             Set(whatValue As Image)
                 ' The image is stored by reference; no copy is made.
@@ -403,7 +395,7 @@ Namespace Win
 
         Public Function GradientMultiHasColors() As Boolean
             Try
-                Return CBool(IIf(_ColorGradientMulti.Count > 0, True, False))
+                Return _ColorGradientMulti.Count > 0
             Catch
 
                 Return False
@@ -445,14 +437,8 @@ Namespace Win
         ''' Callers can tell it apart by HasValue.
         ''' </summary>
         Friend Function GradientMultiGetValues(ByVal whatColorIndex As Integer) As GradientMultiInfoStruct
-            Dim clonedStruct As GradientMultiInfoStruct
-            Dim colorMulti As GradientMultiInfoStruct
             Try
-                colorMulti = _ColorGradientMulti.Item(whatColorIndex)
-                clonedStruct.Color = colorMulti.Color
-                clonedStruct.Position = colorMulti.Position
-
-                Return clonedStruct
+                Return _ColorGradientMulti.Item(whatColorIndex)
             Catch
 
                 Return Nothing
@@ -462,8 +448,8 @@ Namespace Win
         Friend Function GradientMultiChangeValues(ByVal whatColorIndex As Integer, ByVal whatColor As Color, ByVal whatPosition As Single) As Boolean
             Dim temp As GradientMultiInfoStruct
             Try
-                temp.Color = New Color?(whatColor)
-                temp.Position = New Single?(whatPosition)
+                temp.Color = whatColor
+                temp.Position = whatPosition
 
                 ' List items are structure copies, so a stop is changed by storing a whole new
                 ' structure at the index. Setting a field on Item(index) would change only a
@@ -482,7 +468,7 @@ Namespace Win
         ''' </summary>
         Friend Function GradientMultiCanAddColor() As Boolean
             Try
-                Return CBool(IIf(_ColorGradientMulti.Count < GradientMultiMaxColors, True, False))
+                Return _ColorGradientMulti.Count < GradientMultiMaxColors
             Catch
 
                 Return False
@@ -496,8 +482,8 @@ Namespace Win
         Friend Function GradientMultiAddColor(ByVal whatColor As Color, ByVal whatPosition As Single) As Boolean
             Dim temp As GradientMultiInfoStruct
             Try
-                temp.Color = New Color?(whatColor)
-                temp.Position = New Single?(whatPosition)
+                temp.Color = whatColor
+                temp.Position = whatPosition
                 _ColorGradientMulti.Add(temp)
 
                 Return True
@@ -535,7 +521,6 @@ Namespace Win
         ''' message box instead of being thrown to the caller.
         ''' </summary>
         Public Sub FillBackGround(ByRef e As PaintEventArgs, ByVal rect As System.Drawing.Rectangle)
-            If Me Is Nothing Then Exit Sub
             Try
                 With Me
 
@@ -659,11 +644,9 @@ Namespace Win
                                         ' rect's own X and Y are not added.
                                         e.Graphics.DrawImage(.TextureImage, _rect, 0, 0, .TextureImage.Width, .TextureImage.Height, GraphicsUnit.Pixel, _imageAttr)
                                         _imageAttr.Dispose()
-                                        colorMatrix = Nothing
-                                        _rect = Nothing
 
                                     Case Else
-                                        Dim _wrapMode As New System.Drawing.Drawing2D.WrapMode
+                                        Dim _wrapMode As WrapMode
 
                                         Select Case .TextureWrapStyle
                                             Case WrapStylesEnum.Tile
@@ -700,9 +683,8 @@ Namespace Win
         ''' Paints a small preview of the current fill into e.Bounds for a design-time editor.
         ''' </summary>
         Friend Sub FillBackGround(ByRef e As System.Drawing.Design.PaintValueEventArgs)
-            If Me Is Nothing Then Exit Sub
             Try
-                Dim _rect As System.Drawing.Rectangle = CType(e.Bounds, Drawing.Rectangle)
+                Dim _rect As System.Drawing.Rectangle = e.Bounds
 
                 With Me
 
@@ -799,8 +781,6 @@ Namespace Win
                                 ' The preview always stretches the whole image over the bounds.
                                 ' Wrap style, scale and alpha are not applied.
                                 e.Graphics.DrawImage(.TextureImage, _rect, 0, 0, .TextureImage.Width, .TextureImage.Height, GraphicsUnit.Pixel)
-
-                                _rect = Nothing
                             End If
                     End Select
                 End With
@@ -816,7 +796,7 @@ Namespace Win
         ''' already have been copied.
         ''' </summary>
         Public Function CopyFrom(ByVal whatBackColorInfo As clsBackColorInfo) As Boolean
-            Dim tempStructure, originalStructure As GradientMultiInfoStruct
+            Dim originalStructure As GradientMultiInfoStruct
             Try
 
                 If whatBackColorInfo Is Nothing OrElse whatBackColorInfo Is Me Then Return True
@@ -858,9 +838,7 @@ Namespace Win
                     Me._ColorGradientMulti.Clear()
 
                     For Each originalStructure In ._ColorGradientMulti
-                        tempStructure.Position = originalStructure.Position
-                        tempStructure.Color = originalStructure.Color
-                        _ColorGradientMulti.Add(tempStructure)
+                        _ColorGradientMulti.Add(originalStructure)
                     Next
                 End With
 
@@ -1055,8 +1033,7 @@ Namespace Win
                     rect.Y = CInt((h) / 2 - (img.Height / 2))
 
                 Case WrapStylesEnum.Zoom
-                    Dim _delta As Single
-                    Dim _proportionY As Single
+                    Dim _surfaceRatio As Single
                     Dim _ratio As Single
 
                     ' The image's aspect ratio decides which side of the surface is matched. For a
@@ -1065,20 +1042,18 @@ Namespace Win
                     _ratio = CSng(img.Width / img.Height)
 
                     If _ratio > 1.0F Then
-                        _proportionY = CSng(w / h)
+                        _surfaceRatio = CSng(w / h)
 
-                        If _proportionY > _ratio Then
-                            _delta = (h * _ratio)
+                        If _surfaceRatio > _ratio Then
                             rect.Height = h
-                            rect.Width = CInt(_delta)
+                            rect.Width = CInt(h * _ratio)
                             rect.X = CInt(((w) - (rect.Width)) / 2)
                             rect.Y = 0
                         Else
                             ' For a 200x100 image on a 100x150 surface, w/h is below the ratio, so
                             ' the width stays 100, the height becomes 50 and Y is 50.
-                            _delta = (w * (1 / _ratio))
                             rect.Width = (w)
-                            rect.Height = CInt(_delta)
+                            rect.Height = CInt(w * (1 / _ratio))
                             rect.X = 0
                             rect.Y = CInt(((h) - (rect.Height)) / 2)
                         End If
@@ -1087,18 +1062,16 @@ Namespace Win
                         ' A tall image compares h/w with its own h/w instead. For a 100x200 image
                         ' (ratio 0.5) on a 300x200 surface, h/w is below 2, so the height stays
                         ' 200, the width becomes 100 and X is 100.
-                        _proportionY = CSng((h) / (w))
+                        _surfaceRatio = CSng((h) / (w))
 
-                        If _proportionY > 1 / _ratio Then
-                            _delta = (w * (1 / _ratio))
+                        If _surfaceRatio > 1 / _ratio Then
                             rect.Width = (w)
-                            rect.Height = CInt(_delta)
+                            rect.Height = CInt(w * (1 / _ratio))
                             rect.X = 0
                             rect.Y = CInt(((h) - (rect.Height)) / 2)
                         Else
-                            _delta = (h * _ratio)
                             rect.Height = (h)
-                            rect.Width = CInt(_delta)
+                            rect.Width = CInt(h * _ratio)
                             rect.X = CInt(((w) - (rect.Width)) / 2)
                             rect.Y = 0
                         End If
