@@ -15,7 +15,6 @@ Friend Class frmBackColor
     ''' </summary>
     Public Property ColorBackInfo() As Win.clsBackColorInfo
         Get
-            If (_ColorBackInfo Is Nothing) Then Return Nothing
             Return _ColorBackInfo
         End Get
         Set(ByVal value As Win.clsBackColorInfo)
@@ -46,7 +45,7 @@ Friend Class frmBackColor
         ' And binds tighter than Or here, so alpha is off for the hatch tab, and for the texture
         ' tab only when the wrap index is above 3. Keep this in step with
         ' cboWrapStyles_SelectedIndexChanged.
-        PnlAlpha.Enabled = IIf(intTabIndex = 2 Or intTabIndex = 3 And cboWrapStyles.SelectedIndex > 3, False, True)
+        PnlAlpha.Enabled = Not (intTabIndex = 2 Or intTabIndex = 3 And cboWrapStyles.SelectedIndex > 3)
         PnlPreview.Invalidate()
     End Sub
     Private Sub PnlPreview_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PnlPreview.Paint
@@ -103,7 +102,7 @@ Friend Class frmBackColor
                 ColorBackInfo.GradientTwoMode = CType(.SelectedIndex, Win.clsBackColorInfo.GradientModeEnum)
                 PnlPreview.Invalidate()
                 ' The Centered mode takes no blend effect.
-                PnlEffect.Enabled = IIf(ColorBackInfo.GradientTwoMode = Win.clsBackColorInfo.GradientModeEnum.Centered, False, True)
+                PnlEffect.Enabled = ColorBackInfo.GradientTwoMode <> Win.clsBackColorInfo.GradientModeEnum.Centered
             End If
         End With
     End Sub
@@ -113,7 +112,7 @@ Friend Class frmBackColor
                 ColorBackInfo.GradientTwoEffectBlendEffect = CType(.SelectedIndex, Win.clsBackColorInfo.GradientTwoEffectEnum)
                 PnlPreview.Invalidate()
                 ' With no effect, focus and scale have no meaning.
-                PnlFocusAndScale.Enabled = IIf(ColorBackInfo.GradientTwoEffectBlendEffect = Win.clsBackColorInfo.GradientTwoEffectEnum.None, False, True)
+                PnlFocusAndScale.Enabled = ColorBackInfo.GradientTwoEffectBlendEffect <> Win.clsBackColorInfo.GradientTwoEffectEnum.None
             End If
         End With
     End Sub

@@ -22,7 +22,6 @@ Namespace Win
         <Category("Appearance"), Browsable(True), EditorBrowsable(), Description("BackColorInfo contains information about enhanced coloring"), Editor(GetType(BackColorSelectEditor), GetType(System.Drawing.Design.UITypeEditor))> _
         Public Property BackColorInfo() As clsBackColorInfo
             Get
-                If _BackColorInfo Is Nothing Then Return Nothing
                 Return _BackColorInfo
             End Get
             Set(ByVal Value As clsBackColorInfo)
@@ -54,8 +53,7 @@ Namespace Win
 
         <Browsable(False), EditorBrowsable(EditorBrowsableState.Never)> Public Shadows Property BackgroundImage() As Image
             Get
-                If MyBase.BackgroundImage IsNot Nothing Then Return MyBase.BackgroundImage
-                Return Nothing
+                Return MyBase.BackgroundImage
             End Get
             Set(ByVal Value As Image)
                 MyBase.BackgroundImage = Value
@@ -98,9 +96,6 @@ Namespace Win
         Public Sub New(ByVal newBackColorInfo As clsBackColorInfo)
             MyBase.New()
             Try
-                If _BackColorInfo IsNot Nothing Then
-                    _BackColorInfo = Nothing
-                End If
                 ' Assigned before CopyFrom, so a failure swallowed by the Catch still leaves a
                 ' default instance for Paint to use.
                 _BackColorInfo = New clsBackColorInfo
